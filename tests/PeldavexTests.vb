@@ -27,8 +27,8 @@ Public Class PeldavexTests
                     Directory.SetCurrentDirectory(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName)
                     File.WriteAllText("ktScript.kts", TestScript)
                     For Each picture In {("cover.png", 40, 50), ("base.png", 400, 500), ("cel.png", 100, 50)}
-                        Using b As New Bitmap(picture.Item2, picture.Item3)
-                            Graphics.FromImage(b).Clear(Color.Teal)
+                        Using b As New Bitmap(picture.Item2, picture.Item3), g = Graphics.FromImage(b)
+                            g.Clear(Color.Teal)
                             b.Save(picture.Item1)
                         End Using
                     Next
