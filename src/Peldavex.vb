@@ -25,6 +25,7 @@ Module Peldavex
             Script(index) = stime
             index += 1
         Loop Until st.EndOfStream
+        st.Close()
         SCRIPTMax = index - 1
 
 
@@ -70,13 +71,16 @@ Module Peldavex
                     ' placements fit per base picture.
                     CelNo = 0
                     For ii As Byte = 1 To 6
+                        If Cel(ii).Image IsNot Nothing Then Cel(ii).Image.Dispose()
                         Cel(ii).Image = Nothing
 
                         Cel(ii).Location = New Point(1000, 0)
                     Next
                     Form1.Timer1.Enabled = False
                     i += 1
+                    Dim oldBase As Image = Form1.picBase.Image
                     Form1.picBase.Image = System.Drawing.Image.FromFile(Script(i))
+                    If oldBase IsNot Nothing Then oldBase.Dispose()
                 Case "%wait"
                     i += 1
                     Wait(Script(i))
