@@ -13,16 +13,16 @@ Module Peldavex
 
         Dim index As Integer = 0
         Do
-            Dim stime As String = st.ReadLine()
-            If stime.ToLower.StartsWith("%title") Then
-                Script(index) = stime
+            Dim scriptLine As String = st.ReadLine()
+            If scriptLine.ToLower.StartsWith("%title") Then
+                Script(index) = scriptLine
                 index += 1
-                stime = st.ReadLine
-                Form1.ComboBox1.Items.Add(stime)
+                scriptLine = st.ReadLine
+                Form1.ComboBox1.Items.Add(scriptLine)
             End If
             ' After a title, this stores the title text, which sits right after "%title". Only
             ' 5001 lines fit.
-            Script(index) = stime
+            Script(index) = scriptLine
             index += 1
         Loop Until st.EndOfStream
         st.Close()
